@@ -48,7 +48,12 @@ Module GB
         rkey.Close()
 
         System.Threading.Thread.Sleep(shtSelfTimer * 1000)
-        Application.Run(New frmMain)
+        Dim f As New frmMain
+        ' A modal dialog disables the main form while it is open. Windows gives the keyboard back
+        ' to the main form when the dialog closes; under Mono on X it can stay with the closed
+        ' dialog, so it is taken back once the main form is enabled again.
+        AddHandler f.EnabledChanged, Sub() If f.Enabled Then f.BeginInvoke(New MethodInvoker(Sub() f.Focus()))
+        Application.Run(f)
     End Sub
 
     ''' <summary>

@@ -25,9 +25,7 @@ Partial Class frmSpread
         '
         Me.ClientSize = New System.Drawing.Size(200, 200)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.KeyPreview = True
         Me.Name = "frmSpread"
-        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "拡大"
         Me.TopMost = True
