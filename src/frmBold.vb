@@ -70,6 +70,9 @@ Public Class frmBold
         sRect.Width = size
         sRect.Height = size
         g.FillEllipse(br, sRect)
+        g.Dispose()
+        blush.Dispose()
+        br.Dispose()
 
         ' PictureBoxに描画
         Me.picSample.Image = mBitmap

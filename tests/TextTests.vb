@@ -15,6 +15,7 @@ Public Class TextTests
         Using f As frmMain = NewMain()
             AddText(f, 300, 200, "テスト")
             AddText(f, 300, 300, "")
+            AddText(f, 305, 205, "")
             Assert.Equal(2, UBound(Strs))
             Assert.Equal(1, UBound(CType(Hidden(f, "pIndex"), Integer())))
             Dim t As PRESTRINGS = Strs(1)
@@ -43,7 +44,7 @@ Public Class TextTests
             Mouse(f, "MouseMove", 50, 60, MouseButtons.None)
             CallHidden(f.picScreen, "OnDoubleClick", EventArgs.Empty)
             Key(f, "KeyUp", Keys.ShiftKey)
-            Assert.Equal(New Point(50, 60), New Point(Strs(1).X, Strs(1).Y))
+            Assert.Equal(New Rectangle(50, 60, t.X2 - 250, t.Y2 - 140), New Rectangle(Strs(1).X, Strs(1).Y, Strs(1).X2, Strs(1).Y2))
         End Using
     End Sub
 
@@ -62,7 +63,7 @@ Public Class TextTests
     Public Sub ShiftDragOpensTheMagnifierBesideTheSelection()
         Using f As frmMain = NewMain()
             Using g As Graphics = Graphics.FromImage(bmpDesktop)
-                g.FillRectangle(Brushes.Magenta, 200, 100, 100, 100)
+                g.FillRectangle(Brushes.Magenta, 200, 100, 300, 50)
             End Using
             Dim bounds As Rectangle, shown As Integer, during As Boolean
             Answer(Of frmSpread)(Sub(s)
@@ -73,11 +74,11 @@ Public Class TextTests
                                      CallHidden(s, "OnClick", EventArgs.Empty)
                                  End Sub)
             Key(f, "KeyDown", Keys.ShiftKey)
-            Drag(f, 300, 200, 200, 100)
+            Drag(f, 300, 100, 300, 200)
+            Drag(f, 500, 150, 200, 100)
             Key(f, "KeyUp", Keys.ShiftKey)
-            Assert.Equal(New Point(300, 200), bounds.Location)
-            Assert.Equal(bounds.Width, bounds.Height)
-            Assert.True(bounds.Width > 100)
+            ' On the README's 1024x768 screen the scale is min(1024 \ 300, 768 \ 50) / 2 = 1.5.
+            Assert.Equal(New Rectangle(500, 150, 450, 75), bounds)
             Assert.Equal(Color.Magenta.ToArgb(), shown)
             Assert.True(during)
             Assert.False(SpreadMode)
