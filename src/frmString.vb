@@ -20,7 +20,9 @@ Public Class frmString
         If Len(Me.txtString.Text) > 0 Then
             Dim i As Integer = UBound(Strs)
             Dim g As Graphics = Me.CreateGraphics()
-            Dim size As SizeF = g.MeasureString(Me.txtString.Text, New Font(DStr.FontName, CType(DStr.FontSize, Single)))
+            Dim StrFont As New Font(DStr.FontName, CType(DStr.FontSize, Single))
+            Dim size As SizeF = g.MeasureString(Me.txtString.Text, StrFont)
+            StrFont.Dispose()
             g.Dispose()
             ReDim Preserve Strs(i + 1)
             With Strs(i)
