@@ -1,7 +1,5 @@
 Imports Microsoft.Win32
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The start through Sub Main: settings read back, the self-timer's wait, the capture.
 ''' </summary>
