@@ -20,7 +20,7 @@ Public Class frmString
         If Len(Me.txtString.Text) > 0 Then
             Dim i As Integer = UBound(Strs)
             Dim g As Graphics = Me.CreateGraphics()
-            Dim StrFont As New Font(DStr.FontName, CType(DStr.FontSize, Single))
+            Dim StrFont As New Font(DStr.FontName, DStr.FontSize)
             Dim size As SizeF = g.MeasureString(Me.txtString.Text, StrFont)
             StrFont.Dispose()
             g.Dispose()
