@@ -60,8 +60,8 @@ Public Class frmBold
         rect.Y = 0
         rect.Width = Me.picSample.Width
         rect.Height = Me.picSample.Height
-        Dim blush As New SolidBrush(Color.White)
-        g.FillRectangle(blush, rect)
+        Dim backBrush As New SolidBrush(Color.White)
+        g.FillRectangle(backBrush, rect)
         Dim br As New SolidBrush(Color.Black)
         Dim sRect As RectangleF
         ' The box is 128 square, so both axes use width / 2; size 20 gives 54 to 74.
@@ -71,7 +71,7 @@ Public Class frmBold
         sRect.Height = size
         g.FillEllipse(br, sRect)
         g.Dispose()
-        blush.Dispose()
+        backBrush.Dispose()
         br.Dispose()
 
         ' PictureBoxに描画
