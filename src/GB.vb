@@ -64,18 +64,13 @@ Module GB
         Return Color.FromArgb(CInt(rkey.GetValue(Name & "A", 255)), CInt(rkey.GetValue(Name & "R", 255)), CInt(rkey.GetValue(Name & "G", 0)), CInt(rkey.GetValue(Name & "B", 0)))
     End Function
 
-    Public Function min(ByVal a As Integer, ByVal b As Integer) As Integer
-        If a < b Then Return a
-        Return b
-    End Function
-
     ''' <summary>
     ''' Orders two corners so that X1 &lt;= X2 and Y1 &lt;= Y2.
     ''' </summary>
     Public Function GetLeftTopRightBottom(ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer) As MYRECT
         Dim r As MYRECT
-        r.X1 = min(x1, x2)
-        r.Y1 = min(y1, y2)
+        r.X1 = Math.Min(x1, x2)
+        r.Y1 = Math.Min(y1, y2)
         r.X2 = Math.Max(x1, x2)
         r.Y2 = Math.Max(y1, y2)
         Return r
